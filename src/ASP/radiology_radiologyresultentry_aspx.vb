@@ -1186,7 +1186,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControlhdnSysatroPacs() As HtmlInputHidden
             Dim ctrl As New HtmlInputHidden()
-            hdnSysatroPacs = ctrl
+            hdnMediwarePacs = ctrl
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
             ctrl.ID = "hdnSysatroPacs"
