@@ -9,9 +9,14 @@ set -euo pipefail
 cd "$(dirname "$0")"
 ROOT=$PWD
 DATA=${RAD_DATA:-$ROOT/.data}
+# PostgreSQL runs as the user postgres, who must be able to reach its folder.
+if [ "$(id -u)" = 0 ] && ! runuser -u postgres -- test -x "$(dirname "$DATA")"; then
+    DATA=/var/tmp/radiology-$(echo "$ROOT" | md5sum | cut -c1-8)
+fi
 WEB_PORT=${RAD_WEB_PORT:-8080}
 FCGI_PORT=${RAD_FCGI_PORT:-9000}
 PG_PORT=$(grep -o 'Port=[0-9]*' site/web.config | cut -d= -f2)
+export PATH=/usr/lib/postgresql/15/bin:$PATH
 export RAD_WEB_PORT=$WEB_PORT PGPORT=$PG_PORT PGHOST=127.0.0.1 PGUSER=postgres PGDATABASE=radiology
 
 # PostgreSQL will not run as root.
