@@ -72,7 +72,7 @@ CONF
     echo $! > "$DATA/nginx.pid"
     # The first request compiles the master page; wait until the site answers.
     for _ in $(seq 60); do
-        curl -s -o /dev/null "http://127.0.0.1:$WEB_PORT/SignIn.axd" && break
+        curl -sf -o /dev/null "http://127.0.0.1:$WEB_PORT/SignIn.axd" && break
         sleep 1
     done
     echo "The page: http://127.0.0.1:$WEB_PORT/Radiology/RadiologyResultEntry.aspx?Module=RAD"
@@ -81,7 +81,10 @@ CONF
 stop_host() {
     for name in nginx fastcgi; do
         if [ -f "$DATA/$name.pid" ]; then
-            kill "$(cat "$DATA/$name.pid")" 2> /dev/null || true
+            local pid
+            pid=$(cat "$DATA/$name.pid")
+            kill "$pid" 2> /dev/null || true
+            while kill -0 "$pid" 2> /dev/null; do sleep 0.2; done
             rm -f "$DATA/$name.pid"
         fi
     done
@@ -96,9 +99,11 @@ case "${1:-}" in
     start) start ;;
     stop) stop ;;
     test)
+        # Built before the site starts: a new App.dll in site/bin restarts the application.
+        dotnet build tests/Tests.vbproj -nologo -v q
         start
         trap stop EXIT
-        dotnet test tests/Tests.vbproj -nologo
+        dotnet test tests/Tests.vbproj -nologo --no-build
         ;;
     *) echo "usage: $0 start|stop|test" >&2; exit 2 ;;
 esac

@@ -433,7 +433,7 @@ retorn:
         Dim permvals As String = "BW,PW,WW"
         ' The SearchSelection query value picks BW, PW or WW, and BW is the default.
         If Not IsNothing(Request("SearchSelection")) Then
-            If permvals.Contains(Request("SearchSelection")) Then
+            If permvals.Split(","c).Contains(Request("SearchSelection").Trim) Then
                 li = cmbWiseSelection.Items.FindByValue(Request("SearchSelection").Trim)
             Else
                 li = cmbWiseSelection.Items.FindByValue("BW")
