@@ -15,6 +15,7 @@ Public Class Browser
     Private ReadOnly _cookies As New CookieContainer
     Public Property Html As String = ""
     Public Property Location As String
+    Public Property Status As Integer
 
     Public Function Send(ByVal path As String, Optional ByVal body As String = Nothing, Optional ByVal contentType As String = "application/x-www-form-urlencoded") As Integer
         Dim request As HttpWebRequest = WebRequest.Create(Site & path)
@@ -35,7 +36,8 @@ Public Class Browser
         Using response
             Html = New StreamReader(response.GetResponseStream()).ReadToEnd()
             Location = response.Headers("Location")
-            Return response.StatusCode
+            Status = response.StatusCode
+            Return Status
         End Using
     End Function
 

@@ -53,7 +53,8 @@ Public Class PageTests
         Dim visitor As New Browser
         Assert.Equal(302, visitor.Open())
         Assert.Equal("/SignIn.axd?ReturnUrl=" & Uri.EscapeDataString(Browser.PagePath & "?Module=RAD"), visitor.Location, ignoreCase:=True)
-        Assert.Equal("", visitor.ResultLock("P1", "1", "1", "N"))
+        visitor.ResultLock("P1", "1", "1", "N")
+        Assert.Equal(302, visitor.Status)
         Assert.StartsWith("/SignIn.axd?ReturnUrl=", visitor.Location)
         visitor.Send("/SignIn.axd", "UserCode=U2&HoCode=H1&ReturnUrl=" & Uri.EscapeDataString(Browser.PagePath & "?Module=RAD"))
         Assert.Equal(Browser.PagePath & "?Module=RAD", visitor.Location)
