@@ -1,11 +1,11 @@
+' Stand-in for the hospital system's sign-in, which is not part of this project (see README).
 Imports System.Web
 Imports System.Web.SessionState
 
 ''' <summary>
-''' Stand-in for the hospital system's sign-in, which is not part of this project. It asks for a
-''' user code and a hospital code, keeps them in the session as UserCode and HoCode, and sends the
-''' browser back to the page in ReturnUrl. It checks no password. web.config maps it to the
-''' SignInPage setting's path.
+''' Asks for a user code and a hospital code, keeps them in the session as UserCode and HoCode,
+''' and sends the browser back to the page in ReturnUrl. It checks no password. web.config maps
+''' it to the SignInPage setting's path.
 ''' </summary>
 Public Class SignIn
     Implements IHttpHandler, IRequiresSessionState
