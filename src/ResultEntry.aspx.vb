@@ -410,8 +410,7 @@ Partial Class Radiology_ResultEntry
                 GoTo retorn
             End If
         Catch ex As Exception
-            Dim _genFn1 As New GenFunction()
-            _genFn1.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl.ToString, ex, "", "")
+            _genFn.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl.ToString, ex, "", "")
             message = "F"
         End Try
 ' Every path ends here. Callers see "T", "F", "V", "M" or "name@@machine", and any exception gives
@@ -459,7 +458,6 @@ retorn:
             ' The "0" placeholder is added after DataBind so that it stays first.
             CmbCategory.Items.Insert(0, New ListItem("--Category--", "0"))
         Catch ex As Exception
-            Dim _genFn As New GenFunction()
             _genFn.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl.ToString, ex, "", "")
         Finally
         End Try
