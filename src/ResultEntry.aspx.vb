@@ -57,16 +57,11 @@ Partial Class Radiology_ResultEntry
         Dim _dtProductType As New DataTable
         Dim _NSActive As String = ""
         Dim _NSChecked As String = ""
-        Dim _SelectScsp, _NSAll As String
-        _SelectScsp = ""
+        Dim _NSAll As String
         _NSAll = ""
-        _NSActive = ""
-        _NSChecked = ""
-        _dtProductType.Clear()
         Dim i As Integer = 0
         objBLL = New LabResultBLL
         _dtProductType = objBLL.GetProcedureGroups(Request("Module"), Session("UserCode"))
-        Dim cntrlCode As String = hdnNSCode.Value
         If _dtProductType.Rows.Count > 0 Then
             _NSAll = "<span style=""line-height: 10px;margin-top: -10px;"" class='DocSelTitle'><input type='checkbox' id='ChkAll' runat='server' style='float: left;margin-right: 19px;'/>Change Procedure Groups</span> <img id='imgNurseClose' src='../Img/whiteclose.png' title='Close' class='BoxClose' style='background: rgb(100, 93, 93);width: 14px;height: 14px;margin-right: 6px;margin-top:19px;'><ul>"
             ' Groups are listed in PGC_DESC order. i numbers the checkboxes chkProcedure1 to
@@ -357,12 +352,8 @@ Partial Class Radiology_ResultEntry
     Public Shared Function SaveUpdateResultLock(ByVal paramData As Dictionary(Of String, String)) As String
         Dim objBLL As New RadiologyBLL
         Dim dt As New DataTable
-        Dim sbSql As New System.Text.StringBuilder
         Dim message As String
-        Dim sbMessage As String
         Dim _genFn As New GenFunction
-        sbSql.Append("")
-        sbMessage = ""
         Try
             ' This runs first so that Session is checked before the user code is read from it.
             _genFn.CheckSession()
